@@ -5,7 +5,6 @@ Imports System.ComponentModel
 
 Namespace Microsoft.Office.Core
     Public Enum RibbonControlSize
-        RibbonControlSizeRegular = 0
         RibbonControlSizeLarge = 1
     End Enum
 End Namespace
@@ -22,7 +21,6 @@ End Namespace
 
 Namespace Microsoft.Office.Tools.Ribbon
     Public Enum RibbonControlIdType
-        Custom = 0
         Office = 1
     End Enum
 
