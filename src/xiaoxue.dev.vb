@@ -33,7 +33,7 @@ Partial Public Class xiaoxue
         Dim builder As New System.Text.StringBuilder()
         Dim url1 As String = Nothing
         Dim text, size, font As String
-        text = "text=" + FontCode
+        text = "text=" + Uri.EscapeDataString(FontCode)
         size = "&size=" + FontSize.ToString
         font = "&font=" + GetFontName(FontName)
         builder.Append(url).Append(text).Append(size).Append(font)

@@ -69,6 +69,12 @@ Public Class ClickTests
     End Sub
 
     <Fact>
+    Public Sub GetImageUrlEscapesTheTextSoAHashReachesTheServer()
+        Dim addIn = CType(Ribbon, XiaoxueWordAddIn.xiaoxue)
+        Assert.Equal(Server & "text=%2320320&size=12&font=kai", addIn.GetImageUrl("#20320", 12, "標楷體"))
+    End Sub
+
+    <Fact>
     Public Sub GetFontCodeThrowsOnTextShorterThanTwoCharacters()
         Dim addIn = CType(Ribbon, XiaoxueWordAddIn.xiaoxue)
         Assert.Equal("", addIn.GetFontCode("&;"))
