@@ -50,7 +50,7 @@ Partial Public Class xiaoxue
         Globals.ThisAddIn.Application.ScreenUpdating = False
         'wdNoSelection wdSelectionIP
         If Globals.ThisAddIn.Application.Selection.Type = WdSelectionType.wdSelectionIP Then
-            For Each inlineShp In Globals.ThisAddIn.Application.ActiveDocument.InlineShapes
+            For Each inlineShp In Globals.ThisAddIn.Application.ActiveDocument.InlineShapes.Cast(Of InlineShape)().ToList()
                 If inlineShp.AlternativeText.StartsWith("&") And inlineShp.AlternativeText.EndsWith(";") Then
                     ' CInt rounds half to even, so 10.5 point text requests size 10.
                     url1 = GetImageUrl(GetFontCode(inlineShp.AlternativeText), CInt(inlineShp.Range.Font.Size), inlineShp.Range.Font.Name)
@@ -62,7 +62,7 @@ Partial Public Class xiaoxue
                 End If
             Next
         Else
-            For Each inlineShp In Globals.ThisAddIn.Application.Selection.InlineShapes
+            For Each inlineShp In Globals.ThisAddIn.Application.Selection.InlineShapes.Cast(Of InlineShape)().ToList()
                 If inlineShp.AlternativeText.StartsWith("&") And inlineShp.AlternativeText.EndsWith(";") Then
                     url1 = GetImageUrl(GetFontCode(inlineShp.AlternativeText), CInt(inlineShp.Range.Font.Size), inlineShp.Range.Font.Name)
                     Globals.ThisAddIn.Application.ActiveDocument.InlineShapes.AddPicture(url1, False, True, inlineShp.Range).AlternativeText = inlineShp.AlternativeText
