@@ -46,33 +46,36 @@ Partial Public Class xiaoxue
         Dim url1 As String = Nothing
         'wdCursorIBeam wdCursorNormal   wdCursorWait
         Globals.ThisAddIn.Application.System.Cursor = WdCursorType.wdCursorWait
-        ' Screen updating is turned back on, with the normal cursor, after both loops.
+        ' Screen updating is turned back on, with the normal cursor, after both loops, even when one fails.
         Globals.ThisAddIn.Application.ScreenUpdating = False
-        'wdNoSelection wdSelectionIP
-        If Globals.ThisAddIn.Application.Selection.Type = WdSelectionType.wdSelectionIP Then
-            For Each inlineShp In Globals.ThisAddIn.Application.ActiveDocument.InlineShapes.Cast(Of InlineShape)().ToList()
-                If inlineShp.AlternativeText.StartsWith("&") And inlineShp.AlternativeText.EndsWith(";") Then
-                    ' CInt rounds half to even, so 10.5 point text requests size 10.
-                    url1 = GetImageUrl(GetFontCode(inlineShp.AlternativeText), CInt(inlineShp.Range.Font.Size), inlineShp.Range.Font.Name)
-                    ' The picture is embedded, not linked, and keeps the entity alt text so the
-                    ' button can run again. It is inserted before the old shape is deleted.
-                    Globals.ThisAddIn.Application.ActiveDocument.InlineShapes.AddPicture(url1, False, True, inlineShp.Range).AlternativeText = inlineShp.AlternativeText
-                    inlineShp.Range.Paragraphs.BaseLineAlignment = WdBaselineAlignment.wdBaselineAlignCenter 'wdBaselineAlignTop wdBaselineAlignCenter wdBaselineAlignBaseline
-                    inlineShp.Delete()
-                End If
-            Next
-        Else
-            For Each inlineShp In Globals.ThisAddIn.Application.Selection.InlineShapes.Cast(Of InlineShape)().ToList()
-                If inlineShp.AlternativeText.StartsWith("&") And inlineShp.AlternativeText.EndsWith(";") Then
-                    url1 = GetImageUrl(GetFontCode(inlineShp.AlternativeText), CInt(inlineShp.Range.Font.Size), inlineShp.Range.Font.Name)
-                    Globals.ThisAddIn.Application.ActiveDocument.InlineShapes.AddPicture(url1, False, True, inlineShp.Range).AlternativeText = inlineShp.AlternativeText
-                    inlineShp.Range.Paragraphs.BaseLineAlignment = WdBaselineAlignment.wdBaselineAlignCenter 'wdBaselineAlignTop wdBaselineAlignCenter wdBaselineAlignBaseline
-                    inlineShp.Delete()
-                End If
-            Next
-        End If
-        Globals.ThisAddIn.Application.ScreenUpdating = True
-        Globals.ThisAddIn.Application.System.Cursor = WdCursorType.wdCursorNormal
+        Try
+            'wdNoSelection wdSelectionIP
+            If Globals.ThisAddIn.Application.Selection.Type = WdSelectionType.wdSelectionIP Then
+                For Each inlineShp In Globals.ThisAddIn.Application.ActiveDocument.InlineShapes.Cast(Of InlineShape)().ToList()
+                    If inlineShp.AlternativeText.StartsWith("&") And inlineShp.AlternativeText.EndsWith(";") Then
+                        ' CInt rounds half to even, so 10.5 point text requests size 10.
+                        url1 = GetImageUrl(GetFontCode(inlineShp.AlternativeText), CInt(inlineShp.Range.Font.Size), inlineShp.Range.Font.Name)
+                        ' The picture is embedded, not linked, and keeps the entity alt text so the
+                        ' button can run again. It is inserted before the old shape is deleted.
+                        Globals.ThisAddIn.Application.ActiveDocument.InlineShapes.AddPicture(url1, False, True, inlineShp.Range).AlternativeText = inlineShp.AlternativeText
+                        inlineShp.Range.Paragraphs.BaseLineAlignment = WdBaselineAlignment.wdBaselineAlignCenter 'wdBaselineAlignTop wdBaselineAlignCenter wdBaselineAlignBaseline
+                        inlineShp.Delete()
+                    End If
+                Next
+            Else
+                For Each inlineShp In Globals.ThisAddIn.Application.Selection.InlineShapes.Cast(Of InlineShape)().ToList()
+                    If inlineShp.AlternativeText.StartsWith("&") And inlineShp.AlternativeText.EndsWith(";") Then
+                        url1 = GetImageUrl(GetFontCode(inlineShp.AlternativeText), CInt(inlineShp.Range.Font.Size), inlineShp.Range.Font.Name)
+                        Globals.ThisAddIn.Application.ActiveDocument.InlineShapes.AddPicture(url1, False, True, inlineShp.Range).AlternativeText = inlineShp.AlternativeText
+                        inlineShp.Range.Paragraphs.BaseLineAlignment = WdBaselineAlignment.wdBaselineAlignCenter 'wdBaselineAlignTop wdBaselineAlignCenter wdBaselineAlignBaseline
+                        inlineShp.Delete()
+                    End If
+                Next
+            End If
+        Finally
+            Globals.ThisAddIn.Application.ScreenUpdating = True
+            Globals.ThisAddIn.Application.System.Cursor = WdCursorType.wdCursorNormal
+        End Try
         'wdCursorNormal 
     End Sub
 End Class
