@@ -79,11 +79,8 @@ Namespace Microsoft.Office.Interop.Word
             Me.Items = items
         End Sub
 
-        ''' <summary>
-        ''' A loop visits the pictures that were there when it began, whatever it adds or deletes.
-        ''' </summary>
         Public Function GetEnumerator() As Global.System.Collections.IEnumerator Implements Global.System.Collections.IEnumerable.GetEnumerator
-            Return Items.ToArray().GetEnumerator()
+            Return Items.GetEnumerator()
         End Function
 
         ''' <summary>

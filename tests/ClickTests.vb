@@ -5,7 +5,7 @@ Public Class ClickTests
     Private Const Server As String = "http://imagetext.example/imagetextfine/WordProcess.ashx?"
 
     Public Sub New()
-        For Each shape As InlineShape In Word.ActiveDocument.InlineShapes
+        For Each shape In Pictures()
             shape.Delete()
         Next
         Word.Selection.SetRange(0, 0)
