@@ -31,15 +31,12 @@ Partial Public Class xiaoxue
     ''' </summary>
     Public Function GetImageUrl(ByVal FontCode As String, ByVal FontSize As Integer, ByVal FontName As String) As String
         Dim builder As New System.Text.StringBuilder()
-        Dim url1 As String = Nothing
         Dim text, size, font As String
         text = "text=" + Uri.EscapeDataString(FontCode)
         size = "&size=" + FontSize.ToString
         font = "&font=" + GetFontName(FontName)
         builder.Append(url).Append(text).Append(size).Append(font)
-        url1 = builder.ToString
-        builder.Clear()
-        Return url1
+        Return builder.ToString
     End Function
     Private Sub AdjustPicBtn_Click(ByVal sender As Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles AdjustPicBtn.Click
         Dim inlineShp As InlineShape
